@@ -1187,7 +1187,7 @@ Public Class emr_laserhairremoval_aspx
         Me.UpdatePanel2 = panel
         panel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control11))
         panel.ID = "UpdatePanel2"
-        CType(panel, IAttributeAccessor).SetAttribute("style", "height: 95%;")
+        If TypeOf panel Is IAttributeAccessor Then CType(panel, IAttributeAccessor).SetAttribute("style", "height: 95%;")
         Return panel
     End Function
 
