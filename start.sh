@@ -27,7 +27,7 @@ cp -r "$root/node_modules/jquery-ui/dist/themes/cupertino/images" "$lib/css/cupe
 dotnet build "$root/src/App.vbproj" -nologo -v q
 
 # The database: role emr, database emr, and the schema when the database is new.
-pg_ctlcluster 15 main start 2>/dev/null || true
+pg_ctlcluster 15 main start >/dev/null 2>&1 || true
 psql_su() { runuser -u postgres -- psql -v ON_ERROR_STOP=1 -qtA "$@"; }
 [ "$(psql_su -c "SELECT 1 FROM pg_roles WHERE rolname = 'emr'")" = 1 ] || psql_su -c "CREATE ROLE emr LOGIN PASSWORD 'emr'"
 if [ "${1:-}" = --fresh ]; then psql_su -c "DROP DATABASE IF EXISTS emr"; fi

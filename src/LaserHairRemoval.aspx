@@ -10,15 +10,16 @@
     <link href="../CSS/NSStyle.css" rel="stylesheet" type="text/css" />
     <link href="../jqueryui/css/cupertino/jquery-ui-1.10.0.custom.css" rel="stylesheet" />
     <link href="../css/EMRPatientRecord.css" rel="stylesheet" type="text/css" />
+    <script src="../jqueryui/js/jquery.min.js"></script>
+    <script src="../jqueryui/js/jquery-ui.min.js"></script>
+    <script src="../js/EMRCommon.js"></script>
     <script>
         //Added for shortcuts
         document.onkeydown = function (e) {
             if (window.event.keyCode == 83 && (event.altKey)) {
                 event.preventDefault();
                 event.returnValue = false;
-                keycode.value = '83';
-                document.getElementById('#ctl00_ContentPlaceHolder1_btSave').click();
-                document.getElementById('ctl00_ContentPlaceHolder1_tabPatientRecord_btSave').click();
+                document.getElementById('btSave').click();
 
 
             }
