@@ -70,7 +70,8 @@ pids+=($!)
 nginx -c "$run/nginx.conf" &
 pids+=($!)
 
-until curl -s -o /dev/null http://127.0.0.1:8080/Login.aspx; do sleep 1; done
+for i in $(seq 120); do curl -s -o /dev/null http://127.0.0.1:8080/Login.aspx && break; sleep 1; done
+curl -s -o /dev/null http://127.0.0.1:8080/Login.aspx || { echo "The site did not start: see $run/mono.log"; exit 1; }
 echo "Serving: http://127.0.0.1:8080/EMR/LaserHairRemoval.aspx?DoCode=DERM&Pt_No=P1001&VisitNo=V1&VisitDate=16/12/2026&OPIP=O"
 echo "Ctrl+C stops the site."
 wait

@@ -459,7 +459,7 @@ Public Class EMR_LaserHairRemoval
                     .Pulse = CInt(Val(CType(detail.FindControl("txtpulsewidth"), HtmlInputText).Value.Trim))
                     .Trcode = CInt(CType(detail.FindControl("hidtreatmentcode"), HtmlInputHidden).Value.Trim)
                     .teSideEffect = CInt(CType(detail.FindControl("hidsideeffect"), HtmlInputHidden).Value.Trim)
-                    .Remarks = CType(detail.FindControl("txtremerks"), HtmlInputText).Value.Trim().Replace("'", "''")
+                    .Remarks = CType(detail.FindControl("txtremerks"), HtmlInputText).Value.Trim()
                 End With
                 laserHairRemovalDto.ListTreatment.Add(treatmentDetailsDto)
             Next

@@ -1,6 +1,9 @@
 Namespace Cylaza.Sysatro.CAS.Core
     ' The site's general functions: session check, client scripts, the log file and dates.
     Public Class GenFunction
+        ' Requests log at the same time: one append at a time, so that none is lost.
+        Private Shared ReadOnly LogLock As New Object
+
         ' Sends a request with no signed-in user to the sign-in page, to come back here afterwards.
         Public Sub CheckSession()
             Dim context As HttpContext = HttpContext.Current
@@ -22,7 +25,9 @@ Namespace Cylaza.Sysatro.CAS.Core
             Try
                 Dim path As String = HttpContext.Current.Server.MapPath(ConfigurationManager.AppSettings("LogFile"))
                 IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(path))
-                IO.File.AppendAllText(path, DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & " " & message & vbCrLf & If(ex Is Nothing, "", ex.ToString() & vbCrLf))
+                SyncLock LogLock
+                    IO.File.AppendAllText(path, DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & " " & message & vbCrLf & If(ex Is Nothing, "", ex.ToString() & vbCrLf))
+                End SyncLock
             Catch
             End Try
         End Sub
