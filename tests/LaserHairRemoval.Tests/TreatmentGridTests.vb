@@ -8,6 +8,15 @@ Public Class TreatmentGridTests
             {client.Footer("txtsideeffects"), "Redness"}, {client.Footer("hidsideeffects"), "2"}, {client.Footer("txtremarks"), remarks}}
     End Function
 
+    ' A new patient's page with a treatment row added for each remark.
+    Private Shared Function PageWithRows(ParamArray remarks() As String) As PageClient
+        Dim client = PageClient.Open(NewPatient(), "V1")
+        For Each remark In remarks
+            client.Click("imgAdd", Entry(client, remark))
+        Next
+        Return client
+    End Function
+
     <Fact>
     Public Sub AddRowWithEveryFieldFilledAddsTheRowAndEmptiesTheEntryRow()
         Dim client = PageClient.Open(NewPatient(), "V1")
@@ -25,9 +34,7 @@ Public Class TreatmentGridTests
 
     <Fact>
     Public Sub EditRowThenAddRowReplacesThatRowInPlace()
-        Dim client = PageClient.Open(NewPatient(), "V1")
-        client.Click("imgAdd", Entry(client, "first"))
-        client.Click("imgAdd", Entry(client, "second"))
+        Dim client = PageWithRows("first", "second")
         client.Click("ImageButton1", row:=1)
         Assert.Equal("first", client.Fields()(client.Footer("txtremarks")))
         Assert.Equal("2", client.Fields()(client.Footer("hidtreatmentarea")))
@@ -38,10 +45,7 @@ Public Class TreatmentGridTests
 
     <Fact>
     Public Sub DeleteRowRemovesThatRowAlone()
-        Dim client = PageClient.Open(NewPatient(), "V1")
-        client.Click("imgAdd", Entry(client, "first"))
-        client.Click("imgAdd", Entry(client, "second"))
-        client.Click("imgAdd", Entry(client, "third"))
+        Dim client = PageWithRows("first", "second", "third")
         client.Click("imgDelete", row:=2)
         Assert.Equal({"first", "third"}, client.RowValues("txtremerks"))
     End Sub
