@@ -469,6 +469,7 @@ Public Class EMR_LaserHairRemoval
                 RunScript("ShowError('Error','Failed to save!.');", False)
             End If
         Catch ex As Exception
+            RunScript("ShowError('Error','Failed to save!.');", False)
             genFn.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub

@@ -1,4 +1,4 @@
-' Sign-in before the page, and errors that are logged rather than saved.
+' Sign-in before the page, and a failed save that is shown and logged rather than saved.
 Public Class SessionAndErrorTests
     <Fact>
     Public Sub OpeningWithoutASessionLandsOnSignInAndAfterSigningInThePageOpens()
@@ -14,13 +14,14 @@ Public Class SessionAndErrorTests
     End Sub
 
     <Fact>
-    Public Sub SaveWithAnInvalidVisitDateStoresNothingAndLogsTheError()
+    Public Sub SaveWithAnInvalidVisitDateSaysItFailedStoresNothingAndLogsTheError()
         Dim ptNo = NewPatient()
         Dim logFile = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../src/App_Data/ErrorLog.txt"))
         Dim logged = If(IO.File.Exists(logFile), IO.File.ReadAllText(logFile).Length, 0)
         Dim client = PageClient.Open(ptNo, "V1", "2026-12-16")
         client.PostBack(New Dictionary(Of String, String) From {{"txtEarlierSession", "x"}}, eventTarget:="btSave")
         Assert.DoesNotContain("Data Saved Successfully", client.Html)
+        Assert.Contains("ShowError('Error','Failed to save!.')", client.Html)
         Assert.Equal(0L, CLng(Scalar("SELECT count(*) FROM laser_hair_removal WHERE pt_no = @p0", ptNo)))
         Assert.Contains("Invalid Visit Date", IO.File.ReadAllText(logFile).Substring(logged))
     End Sub
