@@ -82,8 +82,7 @@ Public Class EMR_LaserHairRemoval
 
                 Dim dt As DataTable = doctor.GetMedicineTaken(Request("DoCode"), Request("Pt_No"), Request("VisitNo"), Session("HoCode"), "")
                 If dt.Rows.Count > 0 Then
-                    Dim columns = dt.Columns
-                    If columns.Contains("OPN_KEY") AndAlso IsDBNull(dt.Rows(0).Item("OPN_KEY")) Then
+                    If dt.Columns.Contains("OPN_KEY") AndAlso IsDBNull(dt.Rows(0).Item("OPN_KEY")) Then
                         Exit Try
                     End If
                     For i As Integer = 0 To dt.Rows.Count - 1
@@ -119,8 +118,7 @@ Public Class EMR_LaserHairRemoval
             postDt = objDoctor.GetLaserTreatmentDetails(Request("DoCode"), Request("Pt_No"), Request("VisitNo"), Session("HoCode"), "")
 
             If postDt.Rows.Count > 0 Then
-                Dim columns = postDt.Columns
-                If columns.Contains("OPN_KEY") AndAlso IsDBNull(postDt.Rows(0).Item("OPN_KEY")) Then
+                If postDt.Columns.Contains("OPN_KEY") AndAlso IsDBNull(postDt.Rows(0).Item("OPN_KEY")) Then
                     txtEarlierSession.Value = ""
                     txtLastSession.Value = ""
                     txtHOHerpesSimplex.Value = ""
@@ -187,8 +185,7 @@ Public Class EMR_LaserHairRemoval
             preDt = objDoctor.GetTreatmentDetails(Request("DoCode"), Request("Pt_No"), Request("VisitNo"), Session("HoCode"), "")
 
             If preDt.Rows.Count > 0 Then
-                Dim columns = preDt.Columns
-                If columns.Contains("OPN_KEY") AndAlso IsDBNull(preDt.Rows(0).Item("OPN_KEY")) Then
+                If preDt.Columns.Contains("OPN_KEY") AndAlso IsDBNull(preDt.Rows(0).Item("OPN_KEY")) Then
                     rpttreatment.DataSource = New DataTable
                     rpttreatment.DataBind()
                     Exit Try
