@@ -112,13 +112,13 @@ Public Class EMR_LaserHairRemoval
     Sub LoadSavedData()
         Dim objDoctor As New DoctorBLL
         Dim genFn As New GenFunction
-        Dim postDt, preDt As New DataTable
+        Dim laserDt, treatmentDt As New DataTable
 
         Try
-            postDt = objDoctor.GetLaserTreatmentDetails(Request("DoCode"), Request("Pt_No"), Request("VisitNo"), Session("HoCode"), "")
+            laserDt = objDoctor.GetLaserTreatmentDetails(Request("DoCode"), Request("Pt_No"), Request("VisitNo"), Session("HoCode"), "")
 
-            If postDt.Rows.Count > 0 Then
-                If postDt.Columns.Contains("OPN_KEY") AndAlso IsDBNull(postDt.Rows(0).Item("OPN_KEY")) Then
+            If laserDt.Rows.Count > 0 Then
+                If laserDt.Columns.Contains("OPN_KEY") AndAlso IsDBNull(laserDt.Rows(0).Item("OPN_KEY")) Then
                     txtEarlierSession.Value = ""
                     txtLastSession.Value = ""
                     txtHOHerpesSimplex.Value = ""
@@ -129,50 +129,50 @@ Public Class EMR_LaserHairRemoval
                     RadPsoriasis.SelectedValue = "N"
                     RadHODiabetes.SelectedValue = "N"
                 Else
-                    If Not IsDBNull(postDt.Rows(0).Item("EARLIER_SESSION")) Then
-                        txtEarlierSession.Value = postDt.Rows(0).Item("EARLIER_SESSION").ToString
+                    If Not IsDBNull(laserDt.Rows(0).Item("EARLIER_SESSION")) Then
+                        txtEarlierSession.Value = laserDt.Rows(0).Item("EARLIER_SESSION").ToString
                     Else
                         txtEarlierSession.Value = ""
                     End If
-                    If Not IsDBNull(postDt.Rows(0).Item("LAST_SESSION")) Then
-                        txtLastSession.Value = postDt.Rows(0).Item("LAST_SESSION").ToString
+                    If Not IsDBNull(laserDt.Rows(0).Item("LAST_SESSION")) Then
+                        txtLastSession.Value = laserDt.Rows(0).Item("LAST_SESSION").ToString
                     Else
                         txtLastSession.Value = ""
                     End If
-                    If Not IsDBNull(postDt.Rows(0).Item("HERPES_SIMPLEX")) Then
-                        txtHOHerpesSimplex.Value = postDt.Rows(0).Item("HERPES_SIMPLEX").ToString
+                    If Not IsDBNull(laserDt.Rows(0).Item("HERPES_SIMPLEX")) Then
+                        txtHOHerpesSimplex.Value = laserDt.Rows(0).Item("HERPES_SIMPLEX").ToString
                     Else
                         txtHOHerpesSimplex.Value = ""
                     End If
-                    If Not IsDBNull(postDt.Rows(0).Item("EPILEPSY")) Then
-                        txtHOEpilepsy.Value = postDt.Rows(0).Item("EPILEPSY").ToString
+                    If Not IsDBNull(laserDt.Rows(0).Item("EPILEPSY")) Then
+                        txtHOEpilepsy.Value = laserDt.Rows(0).Item("EPILEPSY").ToString
                     Else
                         txtHOEpilepsy.Value = ""
                     End If
-                    If Not IsDBNull(postDt.Rows(0).Item("KELOIDAL_TENDANCY")) Then
-                        txtHOKeloidalTendency.Value = postDt.Rows(0).Item("KELOIDAL_TENDANCY").ToString
+                    If Not IsDBNull(laserDt.Rows(0).Item("KELOIDAL_TENDANCY")) Then
+                        txtHOKeloidalTendency.Value = laserDt.Rows(0).Item("KELOIDAL_TENDANCY").ToString
                     Else
                         txtHOKeloidalTendency.Value = ""
                     End If
-                    If Not IsDBNull(postDt.Rows(0).Item("PREGNENT")) Then
-                        RadPregnancy.SelectedValue = postDt.Rows(0).Item("PREGNENT").ToString
+                    If Not IsDBNull(laserDt.Rows(0).Item("PREGNENT")) Then
+                        RadPregnancy.SelectedValue = laserDt.Rows(0).Item("PREGNENT").ToString
                     Else
                         RadPregnancy.SelectedValue = "N"
                     End If
-                    If Not IsDBNull(postDt.Rows(0).Item("ABNORMAL_BLEEDING")) Then
-                        RadBleedingAbnormality.SelectedValue = postDt.Rows(0).Item("ABNORMAL_BLEEDING").ToString
+                    If Not IsDBNull(laserDt.Rows(0).Item("ABNORMAL_BLEEDING")) Then
+                        RadBleedingAbnormality.SelectedValue = laserDt.Rows(0).Item("ABNORMAL_BLEEDING").ToString
                     Else
                         RadBleedingAbnormality.SelectedValue = "N"
                     End If
-                    If Not IsDBNull(postDt.Rows(0).Item("PSORIASIS")) Then
-                        RadPsoriasis.SelectedValue = postDt.Rows(0).Item("PSORIASIS").ToString
+                    If Not IsDBNull(laserDt.Rows(0).Item("PSORIASIS")) Then
+                        RadPsoriasis.SelectedValue = laserDt.Rows(0).Item("PSORIASIS").ToString
                     Else
                         RadPsoriasis.SelectedValue = "N"
                     End If
-                    If Not IsDBNull(postDt.Rows(0).Item("DIABETES")) Then
-                        If postDt.Rows(0).Item("DIABETES").ToString = "Y" Then
+                    If Not IsDBNull(laserDt.Rows(0).Item("DIABETES")) Then
+                        If laserDt.Rows(0).Item("DIABETES").ToString = "Y" Then
                             RadHODiabetes.SelectedValue = "S"
-                        ElseIf postDt.Rows(0).Item("DIABETES").ToString = "N" Then
+                        ElseIf laserDt.Rows(0).Item("DIABETES").ToString = "N" Then
                             RadHODiabetes.SelectedValue = "U"
                         Else
                             RadHODiabetes.SelectedValue = "N"
@@ -182,15 +182,15 @@ Public Class EMR_LaserHairRemoval
                     End If
                 End If
             End If
-            preDt = objDoctor.GetTreatmentDetails(Request("DoCode"), Request("Pt_No"), Request("VisitNo"), Session("HoCode"), "")
+            treatmentDt = objDoctor.GetTreatmentDetails(Request("DoCode"), Request("Pt_No"), Request("VisitNo"), Session("HoCode"), "")
 
-            If preDt.Rows.Count > 0 Then
-                If preDt.Columns.Contains("OPN_KEY") AndAlso IsDBNull(preDt.Rows(0).Item("OPN_KEY")) Then
+            If treatmentDt.Rows.Count > 0 Then
+                If treatmentDt.Columns.Contains("OPN_KEY") AndAlso IsDBNull(treatmentDt.Rows(0).Item("OPN_KEY")) Then
                     rpttreatment.DataSource = New DataTable
                     rpttreatment.DataBind()
                     Exit Try
                 End If
-                rpttreatment.DataSource = preDt
+                rpttreatment.DataSource = treatmentDt
                 rpttreatment.DataBind()
             Else
                 rpttreatment.DataSource = New DataTable
@@ -219,7 +219,7 @@ Public Class EMR_LaserHairRemoval
         Dim drTreatmentDetails As DataRow
         Dim existingRow As Integer
         Dim newSlNo As Integer
-        Dim dttreatment As DateTime
+        Dim treatmentDate As DateTime
         Try
             dtTreatmentDetails = New DataTable
             existingRow = 0
@@ -261,7 +261,7 @@ Public Class EMR_LaserHairRemoval
                         genFn.RunScript(Me, "ShowError('Warning','Remarks cannot be blank');", True)
                         CType(ctl.FindControl("txtremarks"), HtmlInputText).Focus()
                         Exit Try
-                    ElseIf genFn.ConvertToDate(CType(ctl.FindControl("txtdate"), HtmlInputText).Value.Trim, dttreatment, "dd/MM/yyyy") = False Then
+                    ElseIf genFn.ConvertToDate(CType(ctl.FindControl("txtdate"), HtmlInputText).Value.Trim, treatmentDate, "dd/MM/yyyy") = False Then
                         Throw New Exception("Invalid date in Treatment Area")
                     End If
 
